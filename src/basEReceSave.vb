@@ -530,6 +530,12 @@ Module basEReceSave
                         intRet = Put_PatientData(strWPTCode, currentFields(4).Trim, currentFields(5).Trim, currentFields(6).Trim)
 						
                         strWRenNumber = ""
+                        ' HO and KO values belong to one patient.
+                        strWWHokenNumber = ""
+                        strWWKigo = ""
+                        strWWBango = ""
+                        strWKofuKigo = ""
+                        strWWKohi1FNumber = ""
                     ElseIf currentFields(0) = "KO" Then
                         strWKofuKigo = currentFields(1).Trim
                         strWWKohi1FNumber = currentFields(2).Trim
@@ -568,17 +574,16 @@ Module basEReceSave
                         ' A patient's first treatment line deletes that patient's rows for the
                         ' claim month with the same 区分, insurer number and first public-expense
                         ' number. Put_SinryoData only inserts, so this delete is what lets the
-                        ' same file be imported again without duplicating rows. strWZaiNUM is
-                        ' reused here for the public-expense condition because "= NULL" would
-                        ' match no row.
+                        ' same file be imported again without duplicating rows. Put_SinryoData
+                        ' stores an empty number as NULL, so its condition is IS NULL.
                         If intWWcount2 = 0 Then
                             If strWKofuKigo.Length > 0 Then
                                 strWZaiNUM = "第1公費負担者番号='" & Get_SqlString(strWKofuKigo) & "'"
                             Else
-                                strWZaiNUM = "第1公費負担者番号=NULL"
+                                strWZaiNUM = "第1公費負担者番号 IS NULL"
                             End If
 								
-                            strSQL_CO = "DELETE FROM 患者診療 WHERE 患者番号='" & Get_SqlString(strWPTCode) & "' AND 入外区分='" & strWWKubun & "' AND 診療日 Between '" & Get_SqlString(strWWshinryoKaisi) & "' And '" & Get_SqlString(strWWshinryoSyuryo) & "' AND 保険者番号='" & Get_SqlString(strWWHokenNumber) & "' AND " & strWZaiNUM
+                            strSQL_CO = "DELETE FROM 患者診療 WHERE 患者番号='" & Get_SqlString(strWPTCode) & "' AND 入外区分='" & strWWKubun & "' AND 診療日 Between '" & Get_SqlString(strWWshinryoKaisi) & "' And '" & Get_SqlString(strWWshinryoSyuryo) & "' AND " & If(strWWHokenNumber.Length > 0, "保険者番号='" & Get_SqlString(strWWHokenNumber) & "'", "保険者番号 IS NULL") & " AND " & strWZaiNUM
 								
                             intRet = Execute_Query(strSQL_CO, 0)
 								

@@ -1,0 +1,7 @@
+CREATE TABLE 患者情報 (患者番号 NVARCHAR(20), 氏名 NVARCHAR(100), 性別 NVARCHAR(2), 生年月日 NVARCHAR(10));
+CREATE TABLE 患者保険 (患者番号 NVARCHAR(20), 保険者番号 NVARCHAR(8), 記号 NVARCHAR(40), 番号 NVARCHAR(40), 公費1負担番号 NVARCHAR(8), 公費1需給番号 NVARCHAR(7));
+CREATE TABLE 患者病名 (患者番号 NVARCHAR(20), 主病名 INT, 開始日 NVARCHAR(10), 転帰 INT, 病名 NVARCHAR(200), 病名コード1 NVARCHAR(7), 病名コード2 NVARCHAR(7), 病名コード3 NVARCHAR(7), 病名コード4 NVARCHAR(7), 病名コード5 NVARCHAR(7));
+CREATE TABLE 患者診療 (患者番号 NVARCHAR(20), 入外区分 NVARCHAR(2), 診療日 NVARCHAR(10), 剤番号 INT, 診療行為区分 INT, 剤内連番 INT, 診療行為コード NVARCHAR(9), 名称 NVARCHAR(400), 数量 FLOAT, 単位 NVARCHAR(20), 点数 FLOAT, 回数 INT, 保険者番号 NVARCHAR(8), 第1公費負担者番号 NVARCHAR(8), 更新日 NVARCHAR(30));
+CREATE TABLE 傷病名マスタ (レセ電算コード NVARCHAR(7), 傷病名基本名称 NVARCHAR(100));
+CREATE TABLE 修飾語マスタ (レセ電算修飾語コード NVARCHAR(4), 修飾語名称 NVARCHAR(100));
+CREATE TABLE レセ電算マスタ (電算コード NVARCHAR(9), マスタ名称 NVARCHAR(400), 単位 NVARCHAR(20), 位置1 INT, 桁1 INT, 位置2 INT, 桁2 INT, 位置3 INT, 桁3 INT, 位置4 INT, 桁4 INT);
