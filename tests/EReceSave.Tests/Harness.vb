@@ -14,6 +14,13 @@ Friend Module Harness
     Friend ReadOnly Sjis As Encoding = Encoding.GetEncoding("Shift_JIS")
     Friend ReadOnly CloseIt As Action(Of Form) = Sub(f) f.Close()
 
+    ''' <summary>
+    ''' Presses the button with this text, as in Mono's file and folder dialogs.
+    ''' </summary>
+    Friend Sub Press(dialog As Form, text As String)
+        dialog.Controls.OfType(Of Button)().Single(Function(b) b.Text = text).PerformClick()
+    End Sub
+
     Friend Function Answer(caption As String, act As Action(Of Form)) As KeyValuePair(Of String, Action(Of Form))
         Return New KeyValuePair(Of String, Action(Of Form))(caption, act)
     End Function

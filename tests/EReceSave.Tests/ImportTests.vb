@@ -15,7 +15,7 @@ Public Class ImportTests
     End Function
 
     ' Three patients: the first with HO and KO, the second with HO only, the third with KO only.
-    Private Shared ReadOnly ClaimFile() As String = {
+    Friend Shared ReadOnly ClaimFile() As String = {
         "IR,1,13,1,1234567,,テスト医院,50204,00,0312345678",
         "RE,1,1112,50204,山田太郎,1,3450101,,,,,,,P001",
         "HO,06132013,ア１,123,1,,",
@@ -34,7 +34,7 @@ Public Class ImportTests
         "SY,8830417,5020401,,,,",
         Treat("SI,11,1,111000110,,288,1", 7, 1)}
 
-    Private Shared Function ClaimFolder(ParamArray lines() As String) As String
+    Friend Shared Function ClaimFolder(ParamArray lines() As String) As String
         Dim folder As String = NewFolder()
         File.WriteAllLines(Path.Combine(folder, "RECEIPTC.UKE"), lines, Sjis)
         Return folder
