@@ -40,6 +40,20 @@ Module basNetKyoutuu
     End Function
 
     ''' <summary>
+    ''' Returns the chosen file, or "" when the dialog is cancelled.
+    ''' </summary>
+    Public Function Get_FileName(ByVal strWTitle As String, ByVal strWFile As String) As String
+        Using dlg As New OpenFileDialog
+            dlg.Title = strWTitle
+            dlg.FileName = strWFile
+            If dlg.ShowDialog() = DialogResult.OK Then
+                Return dlg.FileName
+            End If
+        End Using
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Converts a claim-file date GYYMMDD (G: 1 明治, 2 大正, 3 昭和, 4 平成, 5 令和). Mode 4 gives
     ''' "令和2年4月" and mode 6 gives "yyyy/MM/dd". A date that cannot be converted gives "".
     ''' </summary>

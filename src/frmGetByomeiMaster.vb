@@ -26,14 +26,12 @@ Public Class frmGetByomeiMaster
     End Sub
 
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
-        Using dlg As New OpenFileDialog
-            dlg.Title = Me.Text
-            dlg.FileName = txtFileName.Text
-            ' A cancelled dialog leaves the current file name as it is.
-            If dlg.ShowDialog(Me) = DialogResult.OK Then
-                txtFileName.Text = dlg.FileName
-            End If
-        End Using
+        Dim stPath As String
+        stPath = Get_FileName(Me.Text, txtFileName.Text)
+        ' An empty path leaves the current file name as it is.
+        If stPath.Length > 0 Then
+            txtFileName.Text = stPath
+        End If
 
     End Sub
 

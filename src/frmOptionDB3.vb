@@ -18,14 +18,12 @@ Public Class frmOptionDB3
     End Sub
 
     Private Sub cmdSansyo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSansyo.Click
-        Using dlg As New OpenFileDialog
-            dlg.Title = "データベースファイル"
-            dlg.FileName = txtDBName.Text
-            ' A cancelled dialog leaves the current file name as it is.
-            If dlg.ShowDialog(Me) = DialogResult.OK Then
-                txtDBName.Text = dlg.FileName
-            End If
-        End Using
+        Dim stPath As String
+        stPath = Get_FileName("データベースファイル", txtDBName.Text)
+        ' An empty path leaves the current file name as it is.
+        If stPath.Length > 0 Then
+            txtDBName.Text = stPath
+        End If
 
     End Sub
 

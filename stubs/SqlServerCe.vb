@@ -9,8 +9,6 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.SqlServerCe
 
     Public Class SqlCeConnection
-        Implements IDisposable
-
         Friend ReadOnly Connection As SqliteConnection
 
         Public Sub New(ByVal connectionString As String)
@@ -23,10 +21,6 @@ Namespace Global.System.Data.SqlServerCe
 
         Public Sub Close()
             Connection.Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Connection.Dispose()
         End Sub
     End Class
 
