@@ -52,6 +52,7 @@ Module basEReceSave
 			
             Str = ""
         End Try
+        If fields IsNot Nothing Then fields.Close()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		
         Return Str
@@ -391,12 +392,12 @@ Module basEReceSave
 		
         strSQL = "INSERT INTO 患者病名 (患者番号,主病名,開始日,転帰,病名,病名コード1,病名コード2,病名コード3,病名コード4,病名コード5) Values ('" & Get_SqlString(strWWPTCode) & "'," & strWByomei & "," & strWShusyoku & "," & strWTenki & "," & strWByomei2 & "," & strWByomei0(1) & "," & strWByomei0(2) & "," & strWByomei0(3) & "," & strWByomei0(4) & "," & strWByomei0(5) & ")"
 		
-        strSQL2 = "UPDATE 患者病名 SET 主病名=" & strWByomei & ",開始日=" & strWShusyoku & ",転帰=" & strWTenki & ",病名=" & strWByomei2 & ",病名コード1=" & strWByomei0(1) & ",病名コード2=" & strWByomei0(2) & ",病名コード3=" & strWByomei0(3) & ",病名コード4=" & strWByomei0(4) & ",病名コード5=" & strWByomei0(5) & " WHERE 患者番号='" & Get_SqlString(strWWPTCode) & "' AND 開始日=" & strWShusyoku & " AND 病名=" & strWByomei2
+        strSQL2 = "UPDATE 患者病名 SET 主病名=" & strWByomei & ",開始日=" & strWShusyoku & ",転帰=" & strWTenki & ",病名=" & strWByomei2 & ",病名コード1=" & strWByomei0(1) & ",病名コード2=" & strWByomei0(2) & ",病名コード3=" & strWByomei0(3) & ",病名コード4=" & strWByomei0(4) & ",病名コード5=" & strWByomei0(5) & " WHERE 患者番号='" & Get_SqlString(strWWPTCode) & "' AND 開始日" & If(strWShusyoku = "NULL", " IS NULL", "=" & strWShusyoku) & " AND 病名" & If(strWByomei2 = "NULL", " IS NULL", "=" & strWByomei2)
 		
 		
-        ' Update first, and insert when the update does not report exactly one row. Because "=
-        ' NULL" matches nothing in SQL, a diagnosis with no start date or no name gets a new row
-        ' on every import.
+        ' Update first, and insert when the update does not report exactly one row. A diagnosis
+        ' with no start date or no name is matched with IS NULL, so it is not added again on the
+        ' next import.
         intRet = Execute_Query(strSQL2, 0)
         If intRet = 1 Then
             Put_ByomeiData = 1
@@ -495,9 +496,16 @@ Module basEReceSave
             ' One pass over the file as a state machine. IR sets the month, RE starts a patient,
             ' HO and KO hold insurance values, SY lines store diagnoses, and SI/IY/TO/CO lines
             ' store treatments. Other record types are ignored.
-            While fields.EndOfData = False
+            ' Held CO lines are written when the next group starts. A patient's last group ends at
+            ' the next RE or at the end of the file instead, so there an empty treatment line that
+            ' starts a group is read first, which writes them.
+            While fields.EndOfData = False OrElse intZenkai > 0
                 'データを読み込む
-                currentFields = fields.ReadFields()
+                If intZenkai > 0 AndAlso (fields.EndOfData OrElse fields.PeekChars(3) = "RE,") Then
+                    currentFields = ("SI,0" & New String(","c, 42)).Split(","c)
+                Else
+                    currentFields = fields.ReadFields()
+                End If
                 If currentFields.Length > 0 Then
                     strWAttention = currentFields(0)
 					
@@ -726,6 +734,7 @@ Module basEReceSave
             intRet = Log_Write("エラー:Put_FileData", "患者番号=" & strWPTCode & "の" & strWAttention & "で " & ex.Message)
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
+        If fields IsNot Nothing Then fields.Close()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		
         ' Always returns 0.
@@ -916,7 +925,7 @@ Module basEReceSave
             intRet = Execute_Query(strSQL, 0)
 
             ' Every insert statement is written to the log.
-            intRet = Log_Write("SQL:", strSQL)
+            Log_Write("SQL:", strSQL)
 
             If intRet = 1 Then
                 Put_SinryoData = 1

@@ -14,7 +14,8 @@ Public Class ImportTests
         Return head & ",,,,,," & "," & String.Join(",", days)
     End Function
 
-    ' Three patients: the first with HO and KO, the second with HO only, the third with KO only.
+    ' Three patients: the first with HO and KO, the second with HO only, the third with KO only. The
+    ' last two end in a comment line, and the third has a diagnosis that has no name.
     Friend Shared ReadOnly ClaimFile() As String = {
         "IR,1,13,1,1234567,,テスト医院,50204,00,0312345678",
         "RE,1,1112,50204,山田太郎,1,3450101,,,,,,,P001",
@@ -29,10 +30,13 @@ Public Class ImportTests
         "HO,39131016,,456,1,,",
         "SY,0000999,5020410,,,腰痛の疑い,",
         Treat("SI,11,1,111000110,,288,1", 5, 1),
+        "CO,,1,810000001,07",
         "RE,3,1112,50204,佐藤次郎,1,5010505,,,,,,,P003",
         "KO,12130002,1111111,,",
         "SY,8830417,5020401,,,,",
-        Treat("SI,11,1,111000110,,288,1", 7, 1)}
+        "SY,9999999,5020415,,,,",
+        Treat("SI,11,1,111000110,,288,1", 7, 1),
+        "CO,,1,810000001,09"}
 
     Friend Shared Function ClaimFolder(ParamArray lines() As String) As String
         Dim folder As String = NewFolder()
@@ -84,8 +88,9 @@ Public Class ImportTests
                      Query(database, "SELECT * FROM 患者保険 ORDER BY 患者番号"))
         Assert.Equal({"P001|1|2020/04/01|0|本態性高血圧症の疑い|2056|8830417|8002||",
                       "P002|0|2020/04/10|0|腰痛の疑い|0000999||||",
-                      "P003|0|2020/04/01|0|高血圧症|8830417||||"},
-                     Query(database, "SELECT * FROM 患者病名 ORDER BY 患者番号"))
+                      "P003|0|2020/04/01|0|高血圧症|8830417||||",
+                      "P003|0|2020/04/15|0||9999999||||"},
+                     Query(database, "SELECT * FROM 患者病名 ORDER BY 患者番号,開始日"))
         Assert.Equal({"P001|2020/04/01|1|1|111000110|初診料|回|1|06132013|12130001|2",
                       "P001|2020/04/03|2|1|620000001|テスト錠|錠|1|06132013|12130001|2",
                       "P001|2020/04/03|2|2|810000001|処方03日分||1|06132013|12130001|2",
@@ -93,7 +98,9 @@ Public Class ImportTests
                       "P001|2020/04/10|2|1|620000001|テスト錠|錠|2|06132013|12130001|2",
                       "P001|2020/04/10|2|2|810000001|処方03日分||2|06132013|12130001|2",
                       "P002|2020/04/05|1|1|111000110|初診料|回|1|39131016||2",
-                      "P003|2020/04/07|1|1|111000110|初診料|回|1||12130002|2"},
+                      "P002|2020/04/05|1|2|810000001|処方07日分||1|39131016||2",
+                      "P003|2020/04/07|1|1|111000110|初診料|回|1||12130002|2",
+                      "P003|2020/04/07|1|2|810000001|処方09日分||1||12130002|2"},
                      Query(database, "SELECT 患者番号,診療日,剤番号,剤内連番,診療行為コード,名称,単位,回数,保険者番号,第1公費負担者番号,入外区分 FROM 患者診療 ORDER BY 患者番号,診療日,剤番号,剤内連番"))
     End Sub
 End Class
