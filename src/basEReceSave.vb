@@ -286,10 +286,8 @@ Module basEReceSave
         Dim strSQL As String = ""
         Dim strSQL2 As String = ""
 		
-        Dim strWByoCode() As String
 		
         Dim intWK As Integer
-        Dim intStament As Integer
 		
         Dim strWByomei As String = "0"
         Dim strWByomei2 As String = "NULL"
@@ -411,24 +409,15 @@ Module basEReceSave
     End Function
 
     Public Function Put_File_Data(ByVal strWFile As String) As Integer
-        Dim strWString As String = ""
         Dim intRet As Integer
         Dim intStament As Integer = 0
 		
         Dim strWPTCode As String = ""
         Dim strWZaiNUM As String = ""
 		
-        Dim strWData() As String
-        Dim strWData_CO() As String
-        Dim strWData_IY() As String
-        Dim strWData_SY() As String
-        Dim strWData_KO() As String
-        Dim strWData_HO() As String
         Dim strWAttention As String
 		
         Dim strSQL_CO As String = ""
-        Dim strSQL_SY As String
-        Dim strSQL_SY2 As String
 		
         Dim strWWKubun As String = "外来"
         Dim strWWHokenNumber As String = ""
@@ -444,7 +433,6 @@ Module basEReceSave
         Dim intWWcount2 As Integer = 0
         Dim strWKofuKigo As String = ""
 		
-        Dim strWWCurrentDay As String
         Dim strWWShinryoDay As String = ""
 		
         Dim intWK As Integer = 0
@@ -453,15 +441,8 @@ Module basEReceSave
         Dim intWK3 As Integer = 0
 		
 		
-        Dim strWShinryoKaisi As String = ""
-        Dim strWShinryoSyuryo As String = ""
-        Dim strWCurrentDay As String = ""
-        Dim strZenOgami As String = ""
         Dim strWShinryoTuki As String = ""
-        Dim strWHokenBycod As String = ""
-        Dim strWKohiBycod As String = ""
 		
-        Dim intWkiroku As Integer = 0
         Dim intZenkai As Integer = 0
         Dim intWcount As Integer = 0
 		
@@ -472,8 +453,6 @@ Module basEReceSave
         Dim strWTensu(5) As String
         Dim strWGainsyu(5) As String
 		
-        Dim strWRenNumber_2(5) As String
-        Dim intWRenNumber(5, 31) As Integer
         Dim intWRenNumber2(31) As Integer
 		
         Dim intWRenNumber_Max As Integer = 0
@@ -577,8 +556,6 @@ Module basEReceSave
                         intRet = Put_ByomeiData(strWPTCode, currentFields(1).Trim, currentFields(2).Trim, strWZaiNUM, currentFields(4).Trim, currentFields(5).Trim, currentFields(6).Trim)
                     ElseIf currentFields(0) = "SI" OrElse currentFields(0) = "IY" OrElse currentFields(0) = "TO" OrElse currentFields(0) = "CO" Then
 							
-                        intWkiroku = 0
-							
                         ' A patient's first treatment line deletes that patient's rows for the
                         ' claim month with the same 区分, insurer number and first public-expense
                         ' number. Put_SinryoData only inserts, so this delete is what lets the
@@ -602,12 +579,10 @@ Module basEReceSave
                                 strWName(intWK) = ""
                                 strWSuryo(intWK) = ""
                                 strWTensu(intWK) = ""
-                                strWRenNumber_2(intWK) = ""
                                 strWGainsyu(intWK) = ""
 									
                                 For intWK2 = 1 To 31
                                     intWRenNumber2(intWK2) = 0
-                                    intWRenNumber(intWK, intWK2) = 0
                                 Next
 									
                             Next
@@ -660,12 +635,10 @@ Module basEReceSave
                                 strWName(intWK) = ""
                                 strWSuryo(intWK) = ""
                                 strWTensu(intWK) = ""
-                                strWRenNumber_2(intWK) = ""
                                 strWGainsyu(intWK) = ""
 									
                                 For intWK2 = 1 To 31
                                     intWRenNumber2(intWK2) = 0
-                                    intWRenNumber(intWK, intWK2) = 0
                                 Next
                             Next
                             intWRenNumber_Max = 0
@@ -752,9 +725,6 @@ Module basEReceSave
 		
         Dim strSQL As String = ""
         Dim strSQL2 As String = ""
-        Dim strWString As String = ""
-        Dim strWKigo As String
-        Dim strWBango As String
 		
         Dim intRet As Integer
 		
@@ -810,7 +780,6 @@ Module basEReceSave
 		
         Dim strSQL As String = ""
         Dim strSQL2 As String = ""
-        Dim strWString As String = ""
         Dim strWSex As String
         Dim strWBirth As String = ""
 		
@@ -849,7 +818,6 @@ Module basEReceSave
     Public Function Put_SinryoData(ByVal strWWPTCode As String, ByVal strWWZaiNum As String, ByVal strWWSyubetu As String, ByVal sreWWRenNum As String, ByVal StrWWCode As String, ByVal strWWName As String, ByVal strWWSuryo As String, ByVal strWWKaisu As String, ByVal strWWTensu As String, ByVal strWWDay As String, ByVal strWWHokenNumber As String, ByVal strWWKohi1FNumber As String, ByVal strWWGainyu As String) As Integer
 		
         Dim strSQL As String = ""
-        Dim strSQL2 As String = ""
 		
         Dim intRet As Integer
         Dim strWSyubetu As String = "0"
@@ -861,12 +829,9 @@ Module basEReceSave
         Dim strWName As String = "NULL"
         Dim strHokenNumber As String = "NULL"
         Dim strKofu1FNumber As String = "NULL"
-        Dim strWShinryoDay As String
 		
         Dim strWShinryoName() As String
 		
-        Dim intStament As Integer
-        Dim intWRetcode As Integer = 0
 		
         Dim strWK As String = ""
 		

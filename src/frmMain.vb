@@ -57,7 +57,6 @@ Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim intReturn As Integer
-        Dim intMode As Integer = 0
         Dim strPara As String = ""
         Dim frmPass As frmKaniPass
         Try
