@@ -431,7 +431,6 @@ Module basEReceSave
 		
         Dim intWWcount As Integer = 0
         Dim intWWcount2 As Integer = 0
-        Dim strWKofuKigo As String = ""
 		
         Dim strWWShinryoDay As String = ""
 		
@@ -521,11 +520,11 @@ Module basEReceSave
                         strWWHokenNumber = ""
                         strWWKigo = ""
                         strWWBango = ""
-                        strWKofuKigo = ""
                         strWWKohi1FNumber = ""
+                        strWWKohi1JNumber = ""
                     ElseIf currentFields(0) = "KO" Then
-                        strWKofuKigo = currentFields(1).Trim
-                        strWWKohi1FNumber = currentFields(2).Trim
+                        strWWKohi1FNumber = currentFields(1).Trim
+                        strWWKohi1JNumber = currentFields(2).Trim
                     ElseIf currentFields(0) = "HO" Then
                         strWWHokenNumber = currentFields(1).Trim
                         strWWKigo = currentFields(2).Trim
@@ -536,7 +535,7 @@ Module basEReceSave
                         ' whatever HO and KO values were read before it. A patient with no SY line
                         ' gets no insurance row.
                         If intWWcount = 1 Then
-                            intRet = Put_HokenData(strWPTCode, strWWHokenNumber, strWWKigo, strWWBango, strWKofuKigo, strWWKohi1FNumber)
+                            intRet = Put_HokenData(strWPTCode, strWWHokenNumber, strWWKigo, strWWBango, strWWKohi1FNumber, strWWKohi1JNumber)
                             intWWcount = 0
                         End If
 						
@@ -562,8 +561,8 @@ Module basEReceSave
                         ' same file be imported again without duplicating rows. Put_SinryoData
                         ' stores an empty number as NULL, so its condition is IS NULL.
                         If intWWcount2 = 0 Then
-                            If strWKofuKigo.Length > 0 Then
-                                strWZaiNUM = "第1公費負担者番号='" & Get_SqlString(strWKofuKigo) & "'"
+                            If strWWKohi1FNumber.Length > 0 Then
+                                strWZaiNUM = "第1公費負担者番号='" & Get_SqlString(strWWKohi1FNumber) & "'"
                             Else
                                 strWZaiNUM = "第1公費負担者番号 IS NULL"
                             End If
@@ -611,7 +610,7 @@ Module basEReceSave
 											
                                         intRet = Put_SinryoData(strWPTCode, strWRenNumber, strWCode(intWK2).Trim, strWSyubetu(intWK2).Trim, _
                                         strWName(intWK2).Trim, strWSuryo(intWK2), strWTensu(intWK2), "1", _
-                                        strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWKofuKigo, strWWKubun)
+                                        strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
                                     Else
                                         For intWK3 = 1 To 31
                                             If intWRenNumber2(intWK3) > 0 Then
@@ -619,7 +618,7 @@ Module basEReceSave
 													
                                                 intRet = Put_SinryoData(strWPTCode, strWRenNumber, strWCode(intWK2).Trim, strWSyubetu(intWK2).Trim, _
                                                 strWName(intWK2).Trim, strWSuryo(intWK2), strWTensu(intWK2), intWRenNumber2(intWK3).ToString.Trim, _
-                                                strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWKofuKigo, strWWKubun)
+                                                strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
                                             End If
                                         Next
                                             
@@ -683,7 +682,7 @@ Module basEReceSave
 										
                                     intRet = Put_SinryoData(strWPTCode, intWWcount2.ToString, currentFields(1).Trim, intWcount.ToString, _
                                     currentFields(3).Trim, "", currentFields(4).Trim, currentFields(intWK).Trim, _
-                                    currentFields(5).Trim, strWWShinryoDay, strWWHokenNumber, strWKofuKigo, strWWKubun)
+                                    currentFields(5).Trim, strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
                                 End If
 									
                             Next
@@ -828,7 +827,7 @@ Module basEReceSave
         Dim strWKaisu As String = "0"
         Dim strWName As String = "NULL"
         Dim strHokenNumber As String = "NULL"
-        Dim strKofu1FNumber As String = "NULL"
+        Dim strKohi1FNumber As String = "NULL"
 		
         Dim strWShinryoName() As String
 		
@@ -880,12 +879,12 @@ Module basEReceSave
             End If
 			
 			If strWWKohi1FNumber.Length > 0 Then
-                strKofu1FNumber = "'" & Get_SqlString(strWWKohi1FNumber) & "'"
+                strKohi1FNumber = "'" & Get_SqlString(strWWKohi1FNumber) & "'"
             End If
 
             ' 更新日 is Date.Now formatted in the current culture.
             strSQL = "INSERT INTO 患者診療 (患者番号,入外区分,診療日,剤番号,診療行為区分,剤内連番,診療行為コード,名称,数量,単位,点数,回数,保険者番号,第1公費負担者番号,更新日) Values ('" & _
-            Get_SqlString(strWWPTCode) & "','" & Get_SqlString(strWWGainyu) & "','" & Get_SqlString(strWWDay) & "'," & Get_SqlNumber(strWWZaiNum) & "," & Get_SqlNumber(strWSyubetu) & "," & Get_SqlNumber(sreWWRenNum) & "," & strWCode & "," & strWName & "," & Get_SqlNumber(strWSuryo) & "," & strWTani & "," & Get_SqlNumber(strWTensu) & "," & Get_SqlNumber(strWKaisu) & "," & strHokenNumber & "," & strKofu1FNumber & ",'" & Date.Now.ToString & "')"
+            Get_SqlString(strWWPTCode) & "','" & Get_SqlString(strWWGainyu) & "','" & Get_SqlString(strWWDay) & "'," & Get_SqlNumber(strWWZaiNum) & "," & Get_SqlNumber(strWSyubetu) & "," & Get_SqlNumber(sreWWRenNum) & "," & strWCode & "," & strWName & "," & Get_SqlNumber(strWSuryo) & "," & strWTani & "," & Get_SqlNumber(strWTensu) & "," & Get_SqlNumber(strWKaisu) & "," & strHokenNumber & "," & strKohi1FNumber & ",'" & Date.Now.ToString & "')"
 			
             intRet = Execute_Query(strSQL, 0)
 
