@@ -413,9 +413,9 @@ Module basEReceSave
         Dim intStament As Integer = 0
 		
         Dim strWPTCode As String = ""
-        Dim strWZaiNUM As String = ""
+        Dim strWTenki As String = ""
 		
-        Dim strWAttention As String
+        Dim strWRecordType As String
 		
         Dim strSQL_CO As String = ""
 		
@@ -445,18 +445,18 @@ Module basEReceSave
         Dim intZenkai As Integer = 0
         Dim intWcount As Integer = 0
 		
+        Dim strWRenNum(5) As String
         Dim strWSyubetu(5) As String
         Dim strWCode(5) As String
         Dim strWName(5) As String
         Dim strWSuryo(5) As String
         Dim strWTensu(5) As String
-        Dim strWGainsyu(5) As String
 		
-        Dim intWRenNumber2(31) As Integer
+        Dim intWDayKaisu(31) As Integer
 		
-        Dim intWRenNumber_Max As Integer = 0
+        Dim intWDayKaisuFlag As Integer = 0
 		
-        Dim strWRenNumber As String = ""
+        Dim strWZaiNumber As String = ""
 		
         Dim fields As Microsoft.VisualBasic.FileIO.TextFieldParser
         Dim currentFields() As String
@@ -485,7 +485,7 @@ Module basEReceSave
                     currentFields = fields.ReadFields()
                 End If
                 If currentFields.Length > 0 Then
-                    strWAttention = currentFields(0)
+                    strWRecordType = currentFields(0)
 					
                     If currentFields(0) = "IR" Then
                         ' Field 7 plus "01" is the first day of the claim month. Each treatment
@@ -515,7 +515,7 @@ Module basEReceSave
 						
                         intRet = Put_PatientData(strWPTCode, currentFields(4).Trim, currentFields(5).Trim, currentFields(6).Trim)
 						
-                        strWRenNumber = ""
+                        strWZaiNumber = ""
                         ' HO and KO values belong to one patient.
                         strWWHokenNumber = ""
                         strWWKigo = ""
@@ -541,18 +541,18 @@ Module basEReceSave
 						
                         ' Field 3 values 1 to 4 become 0 to 3. Any other value leaves it empty,
                         ' which Put_ByomeiData stores as 0.
-                        strWZaiNUM = ""
+                        strWTenki = ""
                         If currentFields(3).Trim = "1" Then
-                            strWZaiNUM = "0"
+                            strWTenki = "0"
                         ElseIf currentFields(3).Trim = "2" Then
-                            strWZaiNUM = "1"
+                            strWTenki = "1"
                         ElseIf currentFields(3).Trim = "3" Then
-                            strWZaiNUM = "2"
+                            strWTenki = "2"
                         ElseIf currentFields(3).Trim = "4" Then
-                            strWZaiNUM = "3"
+                            strWTenki = "3"
                         End If
 						
-                        intRet = Put_ByomeiData(strWPTCode, currentFields(1).Trim, currentFields(2).Trim, strWZaiNUM, currentFields(4).Trim, currentFields(5).Trim, currentFields(6).Trim)
+                        intRet = Put_ByomeiData(strWPTCode, currentFields(1).Trim, currentFields(2).Trim, strWTenki, currentFields(4).Trim, currentFields(5).Trim, currentFields(6).Trim)
                     ElseIf currentFields(0) = "SI" OrElse currentFields(0) = "IY" OrElse currentFields(0) = "TO" OrElse currentFields(0) = "CO" Then
 							
                         ' A patient's first treatment line deletes that patient's rows for the
@@ -561,31 +561,25 @@ Module basEReceSave
                         ' same file be imported again without duplicating rows. Put_SinryoData
                         ' stores an empty number as NULL, so its condition is IS NULL.
                         If intWWcount2 = 0 Then
-                            If strWWKohi1FNumber.Length > 0 Then
-                                strWZaiNUM = "第1公費負担者番号='" & Get_SqlString(strWWKohi1FNumber) & "'"
-                            Else
-                                strWZaiNUM = "第1公費負担者番号 IS NULL"
-                            End If
-								
-                            strSQL_CO = "DELETE FROM 患者診療 WHERE 患者番号='" & Get_SqlString(strWPTCode) & "' AND 入外区分='" & strWWKubun & "' AND 診療日 Between '" & Get_SqlString(strWWshinryoKaisi) & "' And '" & Get_SqlString(strWWshinryoSyuryo) & "' AND " & If(strWWHokenNumber.Length > 0, "保険者番号='" & Get_SqlString(strWWHokenNumber) & "'", "保険者番号 IS NULL") & " AND " & strWZaiNUM
+                            strSQL_CO = "DELETE FROM 患者診療 WHERE 患者番号='" & Get_SqlString(strWPTCode) & "' AND 入外区分='" & strWWKubun & "' AND 診療日 Between '" & Get_SqlString(strWWshinryoKaisi) & "' And '" & Get_SqlString(strWWshinryoSyuryo) & "' AND " & If(strWWHokenNumber.Length > 0, "保険者番号='" & Get_SqlString(strWWHokenNumber) & "'", "保険者番号 IS NULL") & " AND " & If(strWWKohi1FNumber.Length > 0, "第1公費負担者番号='" & Get_SqlString(strWWKohi1FNumber) & "'", "第1公費負担者番号 IS NULL")
 								
                             intRet = Execute_Query(strSQL_CO, 0)
 								
                             intZenkai = 0
                             For intWK = 1 To 5
+                                strWRenNum(intWK) = ""
                                 strWSyubetu(intWK) = ""
                                 strWCode(intWK) = ""
                                 strWName(intWK) = ""
                                 strWSuryo(intWK) = ""
                                 strWTensu(intWK) = ""
-                                strWGainsyu(intWK) = ""
 									
                                 For intWK2 = 1 To 31
-                                    intWRenNumber2(intWK2) = 0
+                                    intWDayKaisu(intWK2) = 0
                                 Next
 									
                             Next
-                            intWRenNumber_Max = 0
+                            intWDayKaisuFlag = 0
                         End If
 							
 							
@@ -598,27 +592,27 @@ Module basEReceSave
                             intWcount = 0
 								
                             If intZenkai > 0 Then
-                                strWRenNumber = (intWWcount2 - 1).ToString
+                                strWZaiNumber = (intWWcount2 - 1).ToString
 									
                                 For intWK2 = 1 To intZenkai
                                     ' If no line of the group carried day counts, each held
                                     ' comment is stored once, on day 01, with count 1. Otherwise
                                     ' one row is written per day that had a count.
-                                    If intWRenNumber_Max = 0 Then
+                                    If intWDayKaisuFlag = 0 Then
 											
                                         strWWShinryoDay = strWShinryoTuki & "01"
 											
-                                        intRet = Put_SinryoData(strWPTCode, strWRenNumber, strWCode(intWK2).Trim, strWSyubetu(intWK2).Trim, _
-                                        strWName(intWK2).Trim, strWSuryo(intWK2), strWTensu(intWK2), "1", _
-                                        strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
+                                        intRet = Put_SinryoData(strWPTCode, strWZaiNumber, strWSyubetu(intWK2).Trim, strWRenNum(intWK2).Trim, _
+                                        strWCode(intWK2).Trim, strWName(intWK2), strWSuryo(intWK2), "1", _
+                                        strWTensu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
                                     Else
                                         For intWK3 = 1 To 31
-                                            If intWRenNumber2(intWK3) > 0 Then
+                                            If intWDayKaisu(intWK3) > 0 Then
                                                 strWWShinryoDay = strWShinryoTuki & intWK3.ToString("00")
 													
-                                                intRet = Put_SinryoData(strWPTCode, strWRenNumber, strWCode(intWK2).Trim, strWSyubetu(intWK2).Trim, _
-                                                strWName(intWK2).Trim, strWSuryo(intWK2), strWTensu(intWK2), intWRenNumber2(intWK3).ToString.Trim, _
-                                                strWGainsyu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
+                                                intRet = Put_SinryoData(strWPTCode, strWZaiNumber, strWSyubetu(intWK2).Trim, strWRenNum(intWK2).Trim, _
+                                                strWCode(intWK2).Trim, strWName(intWK2), strWSuryo(intWK2), intWDayKaisu(intWK3).ToString.Trim, _
+                                                strWTensu(1), strWWShinryoDay, strWWHokenNumber, strWWKohi1FNumber, strWWKubun)
                                             End If
                                         Next
                                             
@@ -629,18 +623,18 @@ Module basEReceSave
 								
                             intZenkai = 0
                             For intWK = 1 To 5
+                                strWRenNum(intWK) = ""
                                 strWSyubetu(intWK) = ""
                                 strWCode(intWK) = ""
                                 strWName(intWK) = ""
                                 strWSuryo(intWK) = ""
                                 strWTensu(intWK) = ""
-                                strWGainsyu(intWK) = ""
 									
                                 For intWK2 = 1 To 31
-                                    intWRenNumber2(intWK2) = 0
+                                    intWDayKaisu(intWK2) = 0
                                 Next
                             Next
-                            intWRenNumber_Max = 0
+                            intWDayKaisuFlag = 0
                         End If
 							
                         intWcount = intWcount + 1
@@ -650,26 +644,26 @@ Module basEReceSave
                         If currentFields(0) = "CO" Then
                             intZenkai = intZenkai + 1
 								
-                            strWCode(intZenkai) = currentFields(1).Trim
-                            strWSyubetu(intZenkai) = intWcount.ToString
-                            strWName(intZenkai) = currentFields(3).Trim
-                            strWSuryo(intZenkai) = currentFields(4).Trim
-                            strWTensu(intZenkai) = "1"
+                            strWSyubetu(intZenkai) = currentFields(1).Trim
+                            strWRenNum(intZenkai) = intWcount.ToString
+                            strWCode(intZenkai) = currentFields(3).Trim
+                            strWName(intZenkai) = currentFields(4).Trim
+                            strWSuryo(intZenkai) = "1"
                         Else
-                            ' Only the first non-CO line of a group sets strWGainsyu(1) and the
+                            ' Only the first non-CO line of a group sets strWTensu(1) and the
                             ' day counts that the group's held comments use. A non-numeric count
                             ' makes Integer.Parse throw.
-                            If intWRenNumber_Max = 0 Then
-                                strWGainsyu(1) = currentFields(5).Trim
+                            If intWDayKaisuFlag = 0 Then
+                                strWTensu(1) = currentFields(5).Trim
                                 For intWK2 = 13 To 43
                                     If currentFields(intWK2).Trim.Length > 0 Then
-                                        intWRenNumber2(intWK2 - 12) = Integer.Parse(currentFields(intWK2).Trim)
+                                        intWDayKaisu(intWK2 - 12) = Integer.Parse(currentFields(intWK2).Trim)
                                     End If
                                 Next
 									
-                                intWRenNumber_Max = 1
+                                intWDayKaisuFlag = 1
 									
-                                strWRenNumber = intWWcount2.ToString.Trim
+                                strWZaiNumber = intWWcount2.ToString.Trim
                             End If
 								
                             ' Fields 13 to 43 are days 1 to 31 (field number minus 12), and each
@@ -703,7 +697,7 @@ Module basEReceSave
             intStament = 0
             ' Any exception ends the whole import. The log names the patient and record type of
             ' the failing line, and rows already written are not undone by this method.
-            intRet = Log_Write("エラー:Put_FileData", "患者番号=" & strWPTCode & "の" & strWAttention & "で " & ex.Message)
+            intRet = Log_Write("エラー:Put_FileData", "患者番号=" & strWPTCode & "の" & strWRecordType & "で " & ex.Message)
             MessageBox.Show(ex.Message, "エラー発生", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
         If fields IsNot Nothing Then fields.Close()
