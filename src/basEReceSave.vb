@@ -289,41 +289,40 @@ Module basEReceSave
 		
         Dim intWK As Integer
 		
-        Dim strWByomei As String = "0"
-        Dim strWByomei2 As String = "NULL"
-        Dim strWShusyoku As String = "NULL"
+        Dim strWSyuFlag As String = "0"
+        Dim strWBName As String = "NULL"
+        Dim strWKaishi As String = "NULL"
         Dim strWTenki As String = "0"
 		
-        Dim intWWncount As Integer = 0
-        Dim intWWncount1 As Integer = 0
-        Dim intWWncount2 As Integer = 0
+        Dim intWWSlot As Integer = 0
+        Dim intWWSuffixCount As Integer = 0
         Dim strWString As String = ""
 		
-        Dim strWShuByomei(6) As String
-        Dim strWByomei0(6) As String
+        Dim strWSuffixCode(6) As String
+        Dim strWSlotCode(6) As String
 		
-        Dim strWByomei_1(6) As String
-        Dim strWByomei_2(6) As String
+        Dim strWPrefixCode(6) As String
+        Dim strWSlotName(6) As String
 		
-        Dim intWWcount_1 As Integer = 0
+        Dim intWWPrefixCount As Integer = 0
         For intWK = 1 To 6
-            strWByomei0(intWK) = "NULL"
-            strWByomei_1(intWK) = ""
-            strWByomei_2(intWK) = ""
-            strWShuByomei(intWK) = ""
+            strWSlotCode(intWK) = "NULL"
+            strWPrefixCode(intWK) = ""
+            strWSlotName(intWK) = ""
+            strWSuffixCode(intWK) = ""
         Next
 		
         ' Only "01" marks the main diagnosis; any other value stores 0.
         If strWWSyuFlag.Length > 0 AndAlso strWWSyuFlag = "01" Then
-            strWByomei = "1"
+            strWSyuFlag = "1"
         End If
 		
         If strWWBName.Length > 0 Then
-            strWByomei2 = "'" & Get_SqlString(strWWBName) & "'"
+            strWBName = "'" & Get_SqlString(strWWBName) & "'"
         End If
 		
         If strWWkaishi.Length > 0 Then
-            strWShusyoku = "'" & Get_SqlString(basNetKyoutuu.ConvertDate_Receden(strWWkaishi, 6)) & "'"
+            strWKaishi = "'" & Get_SqlString(basNetKyoutuu.ConvertDate_Receden(strWWkaishi, 6)) & "'"
         End If
 		
         If strWWTenki.Length > 0 Then
@@ -331,23 +330,21 @@ Module basEReceSave
         End If
 		
         If strWWSyusyoku.Length > 0 Then
-            intWWncount1 = strWWSyusyoku.Length
-			
             ' The modifier string is read as consecutive 4-character codes. A length that is not a
             ' multiple of 4 makes Substring throw, and since this method has no catch, the whole
             ' file import stops.
-            For intWK = 0 To intWWncount1 - 1 Step 4
+            For intWK = 0 To strWWSyusyoku.Length - 1 Step 4
                 strWString = strWWSyusyoku.Substring(intWK, 4)
 				
                 ' Codes 8000 and above go after the disease code and lower ones before it, so
                 ' slots run prefixes, disease code, suffixes. Example: "20568002" puts 2056 in
                 ' slot 1, the disease code in slot 2 and 8002 in slot 3.
                 If Integer.Parse(strWString) >= 8000 Then
-                    intWWncount2 = intWWncount2 + 1
-                    strWShuByomei(intWWncount2) = strWString
+                    intWWSuffixCount = intWWSuffixCount + 1
+                    strWSuffixCode(intWWSuffixCount) = strWString
                 Else
-                    intWWcount_1 = intWWcount_1 + 1
-                    strWByomei_1(intWWcount_1) = strWString
+                    intWWPrefixCount = intWWPrefixCount + 1
+                    strWPrefixCode(intWWPrefixCount) = strWString
                 End If
             Next
 			
@@ -355,42 +352,42 @@ Module basEReceSave
 		
         ' Slots are 1-based and six fit; a seventh overruns the arrays and throws. Only slots 1 to
         ' 5 reach the code columns, while the name joins all six master names.
-        intWWncount = 1
+        intWWSlot = 1
 		
-        If intWWcount_1 > 0 Then
-            For intWK = 1 To intWWcount_1
+        If intWWPrefixCount > 0 Then
+            For intWK = 1 To intWWPrefixCount
 				
-                strWByomei0(intWWncount) = "'" & strWByomei_1(intWK) & "'"
-                strWByomei_2(intWWncount) = Get_ReceMaster_Byomei(strWByomei_1(intWK), 2)
-                intWWncount = intWWncount + 1
+                strWSlotCode(intWWSlot) = "'" & strWPrefixCode(intWK) & "'"
+                strWSlotName(intWWSlot) = Get_ReceMaster_Byomei(strWPrefixCode(intWK), 2)
+                intWWSlot = intWWSlot + 1
             Next
         End If
 		
-        strWByomei0(intWWncount) = "'" & Get_SqlString(strWWCode) & "'"
+        strWSlotCode(intWWSlot) = "'" & Get_SqlString(strWWCode) & "'"
 		
-        strWByomei_2(intWWncount) = Get_ReceMaster_Byomei(strWWCode, 1)
-        intWWncount = intWWncount + 1
+        strWSlotName(intWWSlot) = Get_ReceMaster_Byomei(strWWCode, 1)
+        intWWSlot = intWWSlot + 1
 		
 		
-        If intWWncount2 > 0 Then
-            For intWK = 1 To intWWncount2
-                strWByomei0(intWWncount) = "'" & strWShuByomei(intWK) & "'"
-                strWByomei_2(intWWncount) = Get_ReceMaster_Byomei(strWShuByomei(intWK), 2)
-                intWWncount = intWWncount + 1
+        If intWWSuffixCount > 0 Then
+            For intWK = 1 To intWWSuffixCount
+                strWSlotCode(intWWSlot) = "'" & strWSuffixCode(intWK) & "'"
+                strWSlotName(intWWSlot) = Get_ReceMaster_Byomei(strWSuffixCode(intWK), 2)
+                intWWSlot = intWWSlot + 1
             Next
         End If
 		
         ' For code 0000999 the name from the file is kept. Otherwise the joined master names
         ' replace it, but only when slot 1 found a master name.
         If strWWCode <> "0000999" Then
-            If strWByomei_2(1).Length > 0 Then
-                strWByomei2 = "'" & Get_SqlString(strWByomei_2(1) & strWByomei_2(2) & strWByomei_2(3) & strWByomei_2(4) & strWByomei_2(5) & strWByomei_2(6)) & "'"
+            If strWSlotName(1).Length > 0 Then
+                strWBName = "'" & Get_SqlString(strWSlotName(1) & strWSlotName(2) & strWSlotName(3) & strWSlotName(4) & strWSlotName(5) & strWSlotName(6)) & "'"
             End If
         End If
 		
-        strSQL = "INSERT INTO 患者病名 (患者番号,主病名,開始日,転帰,病名,病名コード1,病名コード2,病名コード3,病名コード4,病名コード5) Values ('" & Get_SqlString(strWWPTCode) & "'," & strWByomei & "," & strWShusyoku & "," & strWTenki & "," & strWByomei2 & "," & strWByomei0(1) & "," & strWByomei0(2) & "," & strWByomei0(3) & "," & strWByomei0(4) & "," & strWByomei0(5) & ")"
+        strSQL = "INSERT INTO 患者病名 (患者番号,主病名,開始日,転帰,病名,病名コード1,病名コード2,病名コード3,病名コード4,病名コード5) Values ('" & Get_SqlString(strWWPTCode) & "'," & strWSyuFlag & "," & strWKaishi & "," & strWTenki & "," & strWBName & "," & strWSlotCode(1) & "," & strWSlotCode(2) & "," & strWSlotCode(3) & "," & strWSlotCode(4) & "," & strWSlotCode(5) & ")"
 		
-        strSQL2 = "UPDATE 患者病名 SET 主病名=" & strWByomei & ",開始日=" & strWShusyoku & ",転帰=" & strWTenki & ",病名=" & strWByomei2 & ",病名コード1=" & strWByomei0(1) & ",病名コード2=" & strWByomei0(2) & ",病名コード3=" & strWByomei0(3) & ",病名コード4=" & strWByomei0(4) & ",病名コード5=" & strWByomei0(5) & " WHERE 患者番号='" & Get_SqlString(strWWPTCode) & "' AND 開始日" & If(strWShusyoku = "NULL", " IS NULL", "=" & strWShusyoku) & " AND 病名" & If(strWByomei2 = "NULL", " IS NULL", "=" & strWByomei2)
+        strSQL2 = "UPDATE 患者病名 SET 主病名=" & strWSyuFlag & ",開始日=" & strWKaishi & ",転帰=" & strWTenki & ",病名=" & strWBName & ",病名コード1=" & strWSlotCode(1) & ",病名コード2=" & strWSlotCode(2) & ",病名コード3=" & strWSlotCode(3) & ",病名コード4=" & strWSlotCode(4) & ",病名コード5=" & strWSlotCode(5) & " WHERE 患者番号='" & Get_SqlString(strWWPTCode) & "' AND 開始日" & If(strWKaishi = "NULL", " IS NULL", "=" & strWKaishi) & " AND 病名" & If(strWBName = "NULL", " IS NULL", "=" & strWBName)
 		
 		
         ' Update first, and insert when the update does not report exactly one row. A diagnosis
