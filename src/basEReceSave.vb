@@ -805,7 +805,7 @@ Module basEReceSave
     ''' Errors, including non-numeric values rejected by Get_SqlNumber, are logged and swallowed
     ''' here, so one bad treatment line is skipped while the import continues.
     ''' </summary>
-    Public Function Put_SinryoData(ByVal strWWPTCode As String, ByVal strWWZaiNum As String, ByVal strWWSyubetu As String, ByVal sreWWRenNum As String, ByVal StrWWCode As String, ByVal strWWName As String, ByVal strWWSuryo As String, ByVal strWWKaisu As String, ByVal strWWTensu As String, ByVal strWWDay As String, ByVal strWWHokenNumber As String, ByVal strWWKohi1FNumber As String, ByVal strWWGainyu As String) As Integer
+    Public Function Put_SinryoData(ByVal strWWPTCode As String, ByVal strWWZaiNum As String, ByVal strWWSyubetu As String, ByVal strWWRenNum As String, ByVal StrWWCode As String, ByVal strWWName As String, ByVal strWWSuryo As String, ByVal strWWKaisu As String, ByVal strWWTensu As String, ByVal strWWDay As String, ByVal strWWHokenNumber As String, ByVal strWWKohi1FNumber As String, ByVal strWWGainyu As String) As Integer
 		
         Dim strSQL As String = ""
 		
@@ -875,7 +875,7 @@ Module basEReceSave
 
             ' 更新日 is Date.Now formatted in the current culture.
             strSQL = "INSERT INTO 患者診療 (患者番号,入外区分,診療日,剤番号,診療行為区分,剤内連番,診療行為コード,名称,数量,単位,点数,回数,保険者番号,第1公費負担者番号,更新日) Values ('" & _
-            Get_SqlString(strWWPTCode) & "','" & Get_SqlString(strWWGainyu) & "','" & Get_SqlString(strWWDay) & "'," & Get_SqlNumber(strWWZaiNum) & "," & Get_SqlNumber(strWSyubetu) & "," & Get_SqlNumber(sreWWRenNum) & "," & strWCode & "," & strWName & "," & Get_SqlNumber(strWSuryo) & "," & strWTani & "," & Get_SqlNumber(strWTensu) & "," & Get_SqlNumber(strWKaisu) & "," & strHokenNumber & "," & strKohi1FNumber & ",'" & Date.Now.ToString & "')"
+            Get_SqlString(strWWPTCode) & "','" & Get_SqlString(strWWGainyu) & "','" & Get_SqlString(strWWDay) & "'," & Get_SqlNumber(strWWZaiNum) & "," & Get_SqlNumber(strWSyubetu) & "," & Get_SqlNumber(strWWRenNum) & "," & strWCode & "," & strWName & "," & Get_SqlNumber(strWSuryo) & "," & strWTani & "," & Get_SqlNumber(strWTensu) & "," & Get_SqlNumber(strWKaisu) & "," & strHokenNumber & "," & strKohi1FNumber & ",'" & Date.Now.ToString & "')"
 			
             intRet = Execute_Query(strSQL, 0)
 
