@@ -18,7 +18,8 @@ Module basADO
     Public sqlDataRdr2 As SqlCeDataReader
 
     ''' <summary>
-    ''' The INI file that Get_Sys and Put_Sys use.
+    ''' The program's settings file: an INI file named after the executable, in the application
+    ''' folder.
     ''' </summary>
     Public Function Get_IniFileName() As String
         Dim strWPath As String = basNetKyoutuu.Get_AppPath2

@@ -259,12 +259,7 @@ Module basEReceSave
 
         bfStr.Capacity = 256
 		
-        Dim strWPath As String = basNetKyoutuu.Get_AppPath2
-        If Not strWPath.EndsWith("\") Then
-            strWPath = strWPath & "\"
-        End If
-        ' Settings live in an INI file named after the executable, in the application folder.
-        Dim strPath As String = strWPath & basNetKyoutuu.Get_AppExeName2 & ".ini"
+        Dim strPath As String = Get_IniFileName()
 
         ' The buffer holds 256 characters, so longer values are cut. DefaultPath defaults to the
         ' application folder.
@@ -902,11 +897,7 @@ Module basEReceSave
     Public Function Put_Sys() As Integer
         Dim iRetValue As Integer
 
-        Dim strWPath As String = basNetKyoutuu.Get_AppPath2
-        If Not strWPath.EndsWith("\") Then
-            strWPath = strWPath & "\"
-        End If
-        Dim strPath As String = strWPath & basNetKyoutuu.Get_AppExeName2 & ".ini"
+        Dim strPath As String = Get_IniFileName()
 
         iRetValue = WritePrivateProfileString("Option", "DefaultPath", strDefaultPath, strPath)
 
